@@ -140,7 +140,7 @@ Public Class Form1
             End If
             LenChar = LenLong.ToString("#,0") + LenChar
 
-            List.Rows.Add(ic, FName, uStr, LenChar)
+            List.Rows.Add(ic.ToBitmap, FName, uStr, LenChar)
         Next
         FileIcon.ToolTipText = ""
 
@@ -457,8 +457,8 @@ Public Class Form1
             _Revision = Revision
             _Issue = Issue
             _Build = Build
-            ' The startup path is fixed at construction.
-            _AppPath = Application.StartupPath
+            ' The startup path is fixed at construction, with a trailing separator for the names appended to it.
+            _AppPath = Application.StartupPath + Path.DirectorySeparatorChar
 
         End Sub
 
