@@ -432,6 +432,7 @@ Public Class Form1
     End Sub
 
     Private Sub SwitchLog_Click(sender As Object, e As EventArgs) Handles SwitchLog.Click
+        Me.Log.Visible = True
         Me.Log.BringToFront()
         Me.Log.Dock = DockStyle.Fill
 
