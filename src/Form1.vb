@@ -120,7 +120,7 @@ Public Class Form1
         Array.Sort(files)
         For Each r In files
             Dim ic As Icon = System.Drawing.Icon.ExtractAssociatedIcon(r)
-            Dim rt() As String = r.Split("\")
+            Dim rt() As String = r.Split(Path.DirectorySeparatorChar)
             Dim FName As String = rt(rt.Length - 1)
 
             Dim uTime As DateTime = File.GetLastWriteTime(r)
@@ -197,16 +197,16 @@ Public Class Form1
             Exit Sub
         End If
 
-        Dim rt() As String = objDialog.FileName.Split("\")
+        Dim rt() As String = objDialog.FileName.Split(Path.DirectorySeparatorChar)
 
         Try
             Wlog("ImportFIle " + rt(rt.Length - 1), 15)
             ' The generation folder is created before the copy, and it remains even if the copy
             ' fails. CreateDirectory does nothing if the folder already exists.
-            Directory.CreateDirectory(myAppl.AppPath + "generations\" + rt(rt.Length - 1))
+            Directory.CreateDirectory(Path.Combine(myAppl.AppPath, "generations", rt(rt.Length - 1)))
             ' Overwrite is False, so importing a name that is already registered fails and reports
             ' an error. These literals must match SFolder and GFolder.
-            File.Copy(objDialog.FileName, myAppl.AppPath + "source\" + rt(rt.Length - 1), False)
+            File.Copy(objDialog.FileName, Path.Combine(myAppl.AppPath, "source", rt(rt.Length - 1)), False)
             SetStatus4(objDialog.FileName + " を登録しました")
         Catch ex As Exception
             Wlog("ImportFile " + ex.Message, 15)
@@ -244,7 +244,7 @@ Public Class Form1
     Private Sub MakeGeneration()
         Wlog("MakeGeneration " + List.SelectedCells(1).Value, 15)
 
-        Dim fName As String = "source\" + List.SelectedCells(1).Value
+        Dim fName As String = Path.Combine("source", List.SelectedCells(1).Value)
         Dim GenerationTime As String
 
         ' Get FileTime
@@ -256,13 +256,13 @@ Public Class Form1
 
 
         ' Check Folder
-        If Not Directory.Exists("generations\" + List.SelectedCells(1).Value) Then
+        If Not Directory.Exists(Path.Combine("generations", List.SelectedCells(1).Value)) Then
             Wlog("CreateDirectory " + List.SelectedCells(1).Value, 15)
-            Directory.CreateDirectory("generations\" + List.SelectedCells(1).Value)
+            Directory.CreateDirectory(Path.Combine("generations", List.SelectedCells(1).Value))
         End If
 
         Dim genName As String
-        genName = "generations\" + List.SelectedCells(1).Value + "\" + GenerationTime
+        genName = Path.Combine("generations", List.SelectedCells(1).Value, GenerationTime)
 
         Try
             Wlog("Generation Create " + genName, 15)
@@ -286,17 +286,18 @@ Public Class Form1
         Try
             ' The quotes keep a name with spaces as one argument. The path is relative, so it
             ' resolves against the current directory.
-            Process.Start("EXPLORER.EXE", """" + SFolder + "\" + FileName + """")
+            Process.Start("EXPLORER.EXE", """" + Path.Combine(SFolder, FileName) + """")
         Catch ex As Exception
             Wlog(ex.Message.ToString(), 15)
         End Try
 
         ' Check a generation's number.
-        Dim files() As String = Directory.GetFiles(myAppl.AppPath + GFolder + "\" + FileName, "*")
+        Dim files() As String = Directory.GetFiles(Path.Combine(myAppl.AppPath, GFolder, FileName), "*")
 
         ' Generation names are fixed-width timestamps, so they sort in time order as text.
         ' Reversing an ascending listing puts the newest first, and the first GenRowCountLimit
         ' entries are kept.
+        Array.Sort(files)
         Array.Reverse(files)
 
         Dim genCount As Integer = 0
@@ -337,7 +338,7 @@ Public Class Form1
         Call MakeGeneration()
 
         ' 削除
-        Dim fName As String = "source\" + List.SelectedCells(1).Value
+        Dim fName As String = Path.Combine("source", List.SelectedCells(1).Value)
 
         Try
             Wlog("Delete " + fName, 15)
@@ -379,8 +380,8 @@ Public Class Form1
         Wlog("RecoverGeneration", 15)
 
         ' パスの連結
-        Dim fName As String = myAppl.AppPath + SFolder + "\" + List.SelectedCells(1).Value
-        Dim genName As String = GFolder + "\" + List.SelectedCells(1).Value + "\" + Gen
+        Dim fName As String = Path.Combine(myAppl.AppPath, SFolder, List.SelectedCells(1).Value)
+        Dim genName As String = Path.Combine(GFolder, List.SelectedCells(1).Value, Gen)
 
         Wlog(genName, 15)
 

@@ -9,10 +9,10 @@ Public Class Form3
         ' only when no file of that name is left in source.
         Dim Files = Directory.GetDirectories(Form1.myAppl.AppPath & "generations", "*")
         For Each listData In Files
-            Dim flArray = listData.Split("\")
+            Dim flArray = listData.Split(Path.DirectorySeparatorChar)
             ' The last path segment, so "...\generations\a.txt" gives "a.txt".
             Dim SourcePath = flArray(flArray.Length - 1)
-            Dim SourceExist = File.Exists(Form1.myAppl.AppPath & "source\" & SourcePath)
+            Dim SourceExist = File.Exists(Path.Combine(Form1.myAppl.AppPath, "source", SourcePath))
             If Not SourceExist Then
                 FileList.Rows.Add(SourcePath)
             End If
@@ -37,9 +37,9 @@ Public Class Form3
             Genlist.Rows.Clear()
             ' Restoring stays off until a version is picked from the rebuilt list.
             SalvageExec.Enabled = False
-            Dim Files = Directory.GetFiles(Form1.myAppl.AppPath + "generations\" + FileList.SelectedCells(0).Value, "*")
+            Dim Files = Directory.GetFiles(Path.Combine(Form1.myAppl.AppPath, "generations", FileList.SelectedCells(0).Value), "*")
             For Each listData In Files
-                Dim flArray = listData.Split("\")
+                Dim flArray = listData.Split(Path.DirectorySeparatorChar)
                 Dim SourcePath = flArray(flArray.Length - 1)
                 ' The name goes into both columns. The hidden FileName column (index 1) is the one
                 ' SalvageExec_Click reads.
@@ -54,8 +54,8 @@ Public Class Form3
 
     Private Sub SalvageExec_Click(sender As Object, e As EventArgs) Handles SalvageExec.Click
         If MsgBox(FileList.SelectedCells(0).Value + "を復旧しますか？", vbOKCancel, "確認") = vbOK Then
-            Dim SourceFile As String = "source\" + FileList.SelectedCells(0).Value
-            Dim GenerationFile As String = "generations\" + FileList.SelectedCells(0).Value + "\" + Genlist.SelectedCells(1).Value
+            Dim SourceFile As String = Path.Combine("source", FileList.SelectedCells(0).Value)
+            Dim GenerationFile As String = Path.Combine("generations", FileList.SelectedCells(0).Value, Genlist.SelectedCells(1).Value)
             Try
                 Form1.Wlog("copy " & GenerationFile & " to " & SourceFile, 15)
                 ' Without the overwrite flag, Copy throws if the file already exists in source,
@@ -80,9 +80,9 @@ Public Class Form3
                 ' The Try is outside the loop, so one failed delete leaves the remaining folders
                 ' in place.
                 For Each listData In Files
-                    Dim flArray = listData.Split("\")
-                    Dim DeletePath As String = Form1.myAppl.AppPath & "generations\" & flArray(flArray.Length - 1)
-                    Dim SourceExist = File.Exists(Form1.myAppl.AppPath & "source\" & flArray(flArray.Length - 1))
+                    Dim flArray = listData.Split(Path.DirectorySeparatorChar)
+                    Dim DeletePath As String = Path.Combine(Form1.myAppl.AppPath, "generations", flArray(flArray.Length - 1))
+                    Dim SourceExist = File.Exists(Path.Combine(Form1.myAppl.AppPath, "source", flArray(flArray.Length - 1)))
                     If Not SourceExist Then
                         Form1.Wlog("Delete " & DeletePath, 15)
                         Directory.Delete(DeletePath, True)

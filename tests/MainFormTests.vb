@@ -7,7 +7,7 @@ Public Class MainFormTests
         AddSource("b.txt", New String("x"c, 1234))
         Dim f = Start()
 
-        Assert.Equal(2, f.List.Rows.Count)
+        Assert.Equal({"a.txt", "b.txt"}, Names())
         Assert.Equal({"5 B", "2 KB"}, f.List.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(3).Value).ToArray())
         Assert.Equal(" 1. 2.7(708)", f.Status2.Text)
         Assert.StartsWith("保存先ドライブの空き容量は", f.Status4.Text)

@@ -1,0 +1,71 @@
+Public Class DeletedFilesTests
+    Inherits ProgramTest
+
+    Private Shared Sub AddGeneration(name As String, text As String)
+        Directory.CreateDirectory(Path.Combine("generations", name))
+        File.WriteAllText(Path.Combine("generations", name, "2020年01月01日-00時00分00秒"), text)
+    End Sub
+
+    Private Shared Function Listed(grid As DataGridView) As Object()
+        Return grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(0).Value).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub RestoreCopiesTheChosenGenerationBack()
+        AddSource("b.txt", "b")
+        AddGeneration("a.txt", "old")
+        AddGeneration("b.txt", "b")
+        Dim f = Start()
+        Dim files As Object() = Nothing, gens As Object() = Nothing
+        OnDialog(Sub(dlg)
+                     Dim d = DirectCast(dlg, aGFolder.Form3)
+                     files = Listed(d.FileList)
+                     d.FileList.CurrentCell = d.FileList.Rows(0).Cells(0)
+                     Click(d.FileList)
+                     gens = Listed(d.Genlist)
+                     d.Genlist.CurrentCell = d.Genlist.Rows(0).Cells(0)
+                     Press("OK")
+                     d.SalvageExec.PerformClick()
+                 End Sub)
+        f.SalvageCmd.PerformClick()
+
+        Assert.Equal({"a.txt"}, files)
+        Assert.Equal({"2020年01月01日-00時00分00秒"}, gens)
+        Assert.Equal("old", File.ReadAllText(Path.Combine("source", "a.txt")))
+        Assert.Equal({"a.txt", "b.txt"}, Names())
+    End Sub
+
+    <Fact>
+    Public Sub ClearAllRemovesOnlyTheDeletedFilesGenerations()
+        AddSource("b.txt", "b")
+        AddGeneration("a.txt", "old")
+        AddGeneration("b.txt", "b")
+        Dim f = Start()
+        OnDialog(Sub(dlg)
+                     Press("OK")
+                     DirectCast(dlg, aGFolder.Form3).TrashAllClear.PerformClick()
+                 End Sub)
+        f.SalvageCmd.PerformClick()
+
+        Assert.False(Directory.Exists(Path.Combine("generations", "a.txt")))
+        Assert.True(Directory.Exists(Path.Combine("generations", "b.txt")))
+    End Sub
+
+    <Fact>
+    Public Sub NothingDeletedTurnsBothCommandsOff()
+        AddSource("b.txt", "b")
+        AddGeneration("b.txt", "b")
+        Dim f = Start()
+        Dim message As String = Nothing, offs As Boolean() = Nothing
+        OnDialog(Sub(dlg)
+                     Dim d = DirectCast(dlg, aGFolder.Form3)
+                     message = d.Message.Text
+                     offs = {d.SalvageExec.Enabled, d.TrashAllClear.Enabled}
+                     d.CancelCmd.PerformClick()
+                 End Sub)
+        f.SalvageCmd.PerformClick()
+
+        Assert.Equal("復旧可能なファイルはありません", message)
+        Assert.Equal({False, False}, offs)
+    End Sub
+End Class
