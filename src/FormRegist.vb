@@ -19,6 +19,13 @@ Partial Public Class FormRegist
 
     End Sub
 
+    Private Sub OkBtn_Click(sender As Object, e As EventArgs) Handles OkBtn.Click
+        Form1.myConfig.Item("MailAddress") = MailAddress.Text
+        Form1.myConfig.Item("LicenseCode") = LicenseCode.Text
+        Form1.myConfig.Save()
+        Me.Close()
+    End Sub
+
     Private Sub CancelBtn_Click(sender As Object, e As EventArgs) Handles CancelBtn.Click
         Me.Close()
     End Sub
