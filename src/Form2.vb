@@ -81,7 +81,7 @@ Public Class Form2
         Me.Close()
     End Sub
 
-    Private Sub EraseCmd_Click(sender As Object, e As EventArgs) Handles EraseCmd.Click
+    Private Sub EraseCmd_Click(sender As Object, e As EventArgs) Handles EraseCmd.Click, DeleteCmd.Click
         If MsgBox("この世代を削除しますか？", MsgBoxStyle.OkCancel, Generations.SelectedCells(0).Value) <> MsgBoxResult.Ok Then
             Exit Sub
         End If
