@@ -6,10 +6,6 @@ Public Class DeletedFilesTests
         File.WriteAllText(Path.Combine("generations", name, "2020年01月01日-00時00分00秒"), text)
     End Sub
 
-    Private Shared Function Listed(grid As DataGridView) As Object()
-        Return grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(0).Value).ToArray()
-    End Function
-
     <Fact>
     Public Sub RestoreCopiesTheChosenGenerationBack()
         AddSource("b.txt", "b")

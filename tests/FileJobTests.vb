@@ -83,7 +83,7 @@ Public Class FileJobTests
         Dim shown As Object() = Nothing
         OnDialog(Sub(dlg)
                      Dim g = DirectCast(dlg, aGFolder.Form2)
-                     shown = g.Generations.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(0).Value).ToArray()
+                     shown = Listed(g.Generations)
                      g.Generations.CurrentCell = g.Generations.Rows(2).Cells(0)
                      g.RecoverCmd.PerformClick()
                  End Sub)

@@ -30,6 +30,11 @@ Public MustInherit Class ProgramTest
         Return Main.List.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(1).Value)).ToArray()
     End Function
 
+    ' The first column of a list, as shown.
+    Protected Shared Function Listed(grid As DataGridView) As Object()
+        Return grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(0).Value).ToArray()
+    End Function
+
     ' Raises a control's Click as a mouse click does, for the handlers that the forms wire to it.
     Protected Shared Sub Click(c As Control)
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
