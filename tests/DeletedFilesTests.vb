@@ -1,16 +1,11 @@
 Public Class DeletedFilesTests
     Inherits ProgramTest
 
-    Private Shared Sub AddGeneration(name As String, text As String)
-        Directory.CreateDirectory(Path.Combine("generations", name))
-        File.WriteAllText(Path.Combine("generations", name, "2020年01月01日-00時00分00秒"), text)
-    End Sub
-
     <Fact>
     Public Sub RestoreCopiesTheChosenGenerationBack()
         AddSource("b.txt", "b")
-        AddGeneration("a.txt", "old")
-        AddGeneration("b.txt", "b")
+        AddGeneration("a.txt", 1, "old")
+        AddGeneration("b.txt", 1, "b")
         Dim f = Start()
         Dim files As Object() = Nothing, gens As Object() = Nothing
         OnDialog(Sub(dlg)
@@ -34,8 +29,8 @@ Public Class DeletedFilesTests
     <Fact>
     Public Sub ClearAllRemovesOnlyTheDeletedFilesGenerations()
         AddSource("b.txt", "b")
-        AddGeneration("a.txt", "old")
-        AddGeneration("b.txt", "b")
+        AddGeneration("a.txt", 1, "old")
+        AddGeneration("b.txt", 1, "b")
         Dim f = Start()
         OnDialog(Sub(dlg)
                      Press("OK")
@@ -50,7 +45,7 @@ Public Class DeletedFilesTests
     <Fact>
     Public Sub NothingDeletedTurnsBothCommandsOff()
         AddSource("b.txt", "b")
-        AddGeneration("b.txt", "b")
+        AddGeneration("b.txt", 1, "b")
         Dim f = Start()
         Dim message As String = Nothing, offs As Boolean() = Nothing
         OnDialog(Sub(dlg)

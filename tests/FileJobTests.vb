@@ -12,9 +12,8 @@ Public Class FileJobTests
     End Function
 
     Private Sub AddGenerations(ParamArray days As Integer())
-        Directory.CreateDirectory(Gens)
         For Each d In days
-            File.WriteAllText(Path.Combine(Gens, String.Format("2020年01月{0:00}日-00時00分00秒", d)), "day" & d)
+            AddGeneration("a.txt", d, "day" & d)
         Next
     End Sub
 

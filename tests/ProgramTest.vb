@@ -26,6 +26,12 @@ Public MustInherit Class ProgramTest
         File.WriteAllText(Path.Combine("source", name), text)
     End Sub
 
+    ' A generation of the file, saved on that day of January 2020.
+    Protected Shared Sub AddGeneration(name As String, day As Integer, text As String)
+        Directory.CreateDirectory(Path.Combine("generations", name))
+        File.WriteAllText(Path.Combine("generations", name, String.Format("2020年01月{0:00}日-00時00分00秒", day)), text)
+    End Sub
+
     Protected Function Names() As String()
         Return Main.List.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(1).Value)).ToArray()
     End Function
