@@ -339,6 +339,8 @@ Partial Class Form1
         DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.List.RowsDefaultCellStyle = DataGridViewCellStyle3
         Me.List.RowTemplate.ContextMenuStrip = Me.ContextMenuStrip1
+        ' Mono's DataGridView shows the grid's own menu, not a row's: hand the grid the same one.
+        Me.List.ContextMenuStrip = Me.ContextMenuStrip1
         Me.List.RowTemplate.Height = 24
         Me.List.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.List.ShowCellToolTips = False
