@@ -29,15 +29,15 @@ Public Class Form1
         Log.Visible = False
 
         ' Check Folder
-        If Not Directory.Exists(SFolder) Then
-            Directory.CreateDirectory(SFolder)
-            Dim di As New DirectoryInfo(SFolder)
+        If Not Directory.Exists(Path.Combine(Application.StartupPath, SFolder)) Then
+            Directory.CreateDirectory(Path.Combine(Application.StartupPath, SFolder))
+            Dim di As New DirectoryInfo(Path.Combine(Application.StartupPath, SFolder))
             di.Attributes = di.Attributes Or FileAttributes.Hidden
         End If
 
-        If Not Directory.Exists(GFolder) Then
-            Directory.CreateDirectory(GFolder)
-            Dim di As New DirectoryInfo(GFolder)
+        If Not Directory.Exists(Path.Combine(Application.StartupPath, GFolder)) Then
+            Directory.CreateDirectory(Path.Combine(Application.StartupPath, GFolder))
+            Dim di As New DirectoryInfo(Path.Combine(Application.StartupPath, GFolder))
             di.Attributes = di.Attributes Or FileAttributes.Hidden
         End If
 
@@ -244,7 +244,7 @@ Public Class Form1
     Private Sub MakeGeneration()
         Wlog("MakeGeneration " + List.SelectedCells(1).Value, 15)
 
-        Dim fName As String = Path.Combine("source", List.SelectedCells(1).Value)
+        Dim fName As String = Path.Combine(myAppl.AppPath, "source", List.SelectedCells(1).Value)
         Dim GenerationTime As String
 
         ' Get FileTime
@@ -256,13 +256,13 @@ Public Class Form1
 
 
         ' Check Folder
-        If Not Directory.Exists(Path.Combine("generations", List.SelectedCells(1).Value)) Then
+        If Not Directory.Exists(Path.Combine(myAppl.AppPath, "generations", List.SelectedCells(1).Value)) Then
             Wlog("CreateDirectory " + List.SelectedCells(1).Value, 15)
-            Directory.CreateDirectory(Path.Combine("generations", List.SelectedCells(1).Value))
+            Directory.CreateDirectory(Path.Combine(myAppl.AppPath, "generations", List.SelectedCells(1).Value))
         End If
 
         Dim genName As String
-        genName = Path.Combine("generations", List.SelectedCells(1).Value, GenerationTime)
+        genName = Path.Combine(myAppl.AppPath, "generations", List.SelectedCells(1).Value, GenerationTime)
 
         Try
             Wlog("Generation Create " + genName, 15)
@@ -284,9 +284,8 @@ Public Class Form1
 
         ' 実行
         Try
-            ' The quotes keep a name with spaces as one argument. The path is relative, so it
-            ' resolves against the current directory.
-            Process.Start("EXPLORER.EXE", """" + Path.Combine(SFolder, FileName) + """")
+            ' The quotes keep a name with spaces as one argument.
+            Process.Start("EXPLORER.EXE", """" + Path.Combine(myAppl.AppPath, SFolder, FileName) + """")
         Catch ex As Exception
             Wlog(ex.Message.ToString(), 15)
         End Try
@@ -338,7 +337,7 @@ Public Class Form1
         Call MakeGeneration()
 
         ' 削除
-        Dim fName As String = Path.Combine("source", List.SelectedCells(1).Value)
+        Dim fName As String = Path.Combine(myAppl.AppPath, "source", List.SelectedCells(1).Value)
 
         Try
             Wlog("Delete " + fName, 15)
@@ -381,7 +380,7 @@ Public Class Form1
 
         ' パスの連結
         Dim fName As String = Path.Combine(myAppl.AppPath, SFolder, List.SelectedCells(1).Value)
-        Dim genName As String = Path.Combine(GFolder, List.SelectedCells(1).Value, Gen)
+        Dim genName As String = Path.Combine(myAppl.AppPath, GFolder, List.SelectedCells(1).Value, Gen)
 
         Wlog(genName, 15)
 

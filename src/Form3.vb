@@ -54,8 +54,8 @@ Public Class Form3
 
     Private Sub SalvageExec_Click(sender As Object, e As EventArgs) Handles SalvageExec.Click
         If MsgBox(FileList.SelectedCells(0).Value + "を復旧しますか？", vbOKCancel, "確認") = vbOK Then
-            Dim SourceFile As String = Path.Combine("source", FileList.SelectedCells(0).Value)
-            Dim GenerationFile As String = Path.Combine("generations", FileList.SelectedCells(0).Value, Genlist.SelectedCells(1).Value)
+            Dim SourceFile As String = Path.Combine(Form1.myAppl.AppPath, "source", FileList.SelectedCells(0).Value)
+            Dim GenerationFile As String = Path.Combine(Form1.myAppl.AppPath, "generations", FileList.SelectedCells(0).Value, Genlist.SelectedCells(1).Value)
             Try
                 Form1.Wlog("copy " & GenerationFile & " to " & SourceFile, 15)
                 ' Without the overwrite flag, Copy throws if the file already exists in source,

@@ -16,7 +16,7 @@ Public Class DeletedFilesTests
                      gens = Listed(d.Genlist)
                      d.Genlist.CurrentCell = d.Genlist.Rows(0).Cells(0)
                      Press("OK")
-                     d.SalvageExec.PerformClick()
+                     FromElsewhere(Sub() d.SalvageExec.PerformClick())
                  End Sub)
         f.SalvageCmd.PerformClick()
 

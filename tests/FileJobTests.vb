@@ -52,7 +52,7 @@ Public Class FileJobTests
         AddSource("a.txt", "a")
         AddGenerations(4, 1, 3, 2)
         Dim f = Start()
-        f.EditCmd.PerformClick()
+        FromElsewhere(Sub() f.EditCmd.PerformClick())
 
         Dim saved = File.GetLastWriteTime(Path.Combine("source", "a.txt")).ToString(Stamp)
         Assert.Equal({"2020年01月03日-00時00分00秒", "2020年01月04日-00時00分00秒", saved}, GenNames())
@@ -68,7 +68,7 @@ Public Class FileJobTests
         Assert.Equal({"a.txt", "b.txt"}, Names())
 
         Press("Yes")
-        f.DeleteCmd.PerformClick()
+        FromElsewhere(Sub() f.DeleteCmd.PerformClick())
         Assert.Equal({"b.txt"}, Names())
         Assert.False(File.Exists(Path.Combine("source", "a.txt")))
         Assert.Equal("a", File.ReadAllText(Directory.GetFiles(Gens).Single()))

@@ -16,6 +16,15 @@ Public Class MainFormTests
     End Sub
 
     <Fact>
+    Public Sub StartFromAnotherFolderMakesTheFoldersBesideTheExe()
+        Directory.Delete("source")
+        FromElsewhere(Sub() Start())
+
+        Assert.True(Directory.Exists("source"))
+        Assert.True(Directory.Exists("generations"))
+    End Sub
+
+    <Fact>
     Public Sub ReShowListsAFileAddedSince()
         AddSource("a.txt", "a")
         Dim f = Start()

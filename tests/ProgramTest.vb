@@ -66,6 +66,19 @@ Public MustInherit Class ProgramTest
                  End Sub)
     End Sub
 
+    ' Runs a step as the program does when started from another folder, which is removed again.
+    Protected Shared Sub FromElsewhere(act As Action)
+        Dim dir = Path.Combine(Path.GetTempPath(), "aGFolder.elsewhere")
+        Directory.CreateDirectory(dir)
+        Environment.CurrentDirectory = dir
+        Try
+            act()
+        Finally
+            Environment.CurrentDirectory = Application.StartupPath
+            Directory.Delete(dir, True)
+        End Try
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each f In Application.OpenForms.Cast(Of Form)().ToList()
             f.Close()
