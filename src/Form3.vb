@@ -23,7 +23,8 @@ Public Class Form3
             Message.Text = "復旧可能なファイルはありません"
         Else
             TrashAllClear.Enabled = True
-            SalvageExec.Enabled = True
+            ' Restoring waits until a file is clicked and its versions are listed.
+            SalvageExec.Enabled = False
             Message.Text = "復活させるファイルと世代を選択してください"
         End If
     End Sub

@@ -7,10 +7,11 @@ Public Class DeletedFilesTests
         AddGeneration("a.txt", 1, "old")
         AddGeneration("b.txt", 1, "b")
         Dim f = Start()
-        Dim files As Object() = Nothing, gens As Object() = Nothing
+        Dim files As Object() = Nothing, gens As Object() = Nothing, offAtFirst As Boolean
         OnDialog(Sub(dlg)
                      Dim d = DirectCast(dlg, aGFolder.Form3)
                      files = Listed(d.FileList)
+                     offAtFirst = Not d.SalvageExec.Enabled
                      d.FileList.CurrentCell = d.FileList.Rows(0).Cells(0)
                      Click(d.FileList)
                      gens = Listed(d.Genlist)
@@ -20,6 +21,7 @@ Public Class DeletedFilesTests
                  End Sub)
         f.SalvageCmd.PerformClick()
 
+        Assert.True(offAtFirst)
         Assert.Equal({"a.txt"}, files)
         Assert.Equal({"2020年01月01日-00時00分00秒"}, gens)
         Assert.Equal("old", File.ReadAllText(Path.Combine("source", "a.txt")))
