@@ -134,9 +134,9 @@ Public Class Form1
             LenChar = " B"
             If LenLong > 1000 Then
                 LenChar = " KB"
-                ' "/" gives a Double, which is rounded back to Long. For example, 1234 bytes gives
-                ' 2.234, shown as "2 KB". Exactly 1000 bytes stays "1,000 B".
-                LenLong = LenLong / 1000 + 1
+                ' Rounded up to whole KB, so 1234 and 2000 bytes both show as "2 KB". Exactly 1000
+                ' bytes stays "1,000 B".
+                LenLong = Math.Ceiling(LenLong / 1000)
             End If
             LenChar = LenLong.ToString("#,0") + LenChar
 

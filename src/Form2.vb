@@ -32,15 +32,15 @@ Public Class Form2
             ' file size format
             Dim lLen As Long = fi.Length
             Dim sLen As String = " B"
-            ' Sizes use 1000 as the unit and round up. For example, 1,500,000 bytes gives 1501 KB,
-            ' then 3 MB. Exactly 1000 bytes stays "1000 B".
+            ' Sizes use 1000 as the unit and round up. For example, 1,500,000 bytes gives 1500 KB,
+            ' then 2 MB, and 2000 bytes gives 2 KB. Exactly 1000 bytes stays "1000 B".
             If lLen > 1000 Then
                 sLen = " KB"
-                lLen = CLng(lLen / 1000 + 1)
+                lLen = CLng(Math.Ceiling(lLen / 1000))
             End If
             If lLen > 1000 Then
                 sLen = " MB"
-                lLen = CLng(lLen / 1000 + 1)
+                lLen = CLng(Math.Ceiling(lLen / 1000))
             End If
             count += 1
             ' Every file counts toward the limit, and files past it are deleted from disk, not
