@@ -89,10 +89,11 @@ Public Class Form3
                         Directory.Delete(DeletePath, True)
                     End If
                 Next
+                Form1.SetStatus4("削除済ファイルは完全削除されました", 0)
             Catch ex As Exception
                 Form1.Wlog("Delete " & ex.Message, 15)
+                Form1.SetStatus4("削除済ファイルの完全削除に失敗しました", 0)
             End Try
-            Form1.SetStatus4("削除済ファイルは完全削除されました", 0)
             Me.Close()
         End If
     End Sub
