@@ -203,10 +203,10 @@ Public Class Form1
             Wlog("ImportFIle " + rt(rt.Length - 1), 15)
             ' The generation folder is created before the copy, and it remains even if the copy
             ' fails. CreateDirectory does nothing if the folder already exists.
-            Directory.CreateDirectory(Path.Combine(myAppl.AppPath, "generations", rt(rt.Length - 1)))
-            ' Overwrite is False, so importing a name that is already registered fails and reports
-            ' an error. These literals must match SFolder and GFolder.
-            File.Copy(objDialog.FileName, Path.Combine(myAppl.AppPath, "source", rt(rt.Length - 1)), False)
+            Directory.CreateDirectory(Path.Combine(myAppl.AppPath, GFolder, rt(rt.Length - 1)))
+            ' Overwrite is False, so importing a name that is already registered fails and reports an
+            ' error.
+            File.Copy(objDialog.FileName, Path.Combine(myAppl.AppPath, SFolder, rt(rt.Length - 1)), False)
             SetStatus4(objDialog.FileName + " を登録しました")
         Catch ex As Exception
             Wlog("ImportFile " + ex.Message, 15)
@@ -244,7 +244,7 @@ Public Class Form1
     Private Sub MakeGeneration()
         Wlog("MakeGeneration " + List.SelectedCells(1).Value, 15)
 
-        Dim fName As String = Path.Combine(myAppl.AppPath, "source", List.SelectedCells(1).Value)
+        Dim fName As String = Path.Combine(myAppl.AppPath, SFolder, List.SelectedCells(1).Value)
         Dim GenerationTime As String
 
         ' Get FileTime
@@ -256,13 +256,13 @@ Public Class Form1
 
 
         ' Check Folder
-        If Not Directory.Exists(Path.Combine(myAppl.AppPath, "generations", List.SelectedCells(1).Value)) Then
+        If Not Directory.Exists(Path.Combine(myAppl.AppPath, GFolder, List.SelectedCells(1).Value)) Then
             Wlog("CreateDirectory " + List.SelectedCells(1).Value, 15)
-            Directory.CreateDirectory(Path.Combine(myAppl.AppPath, "generations", List.SelectedCells(1).Value))
+            Directory.CreateDirectory(Path.Combine(myAppl.AppPath, GFolder, List.SelectedCells(1).Value))
         End If
 
         Dim genName As String
-        genName = Path.Combine(myAppl.AppPath, "generations", List.SelectedCells(1).Value, GenerationTime)
+        genName = Path.Combine(myAppl.AppPath, GFolder, List.SelectedCells(1).Value, GenerationTime)
 
         Try
             Wlog("Generation Create " + genName, 15)
@@ -337,7 +337,7 @@ Public Class Form1
         Call MakeGeneration()
 
         ' 削除
-        Dim fName As String = Path.Combine(myAppl.AppPath, "source", List.SelectedCells(1).Value)
+        Dim fName As String = Path.Combine(myAppl.AppPath, SFolder, List.SelectedCells(1).Value)
 
         Try
             Wlog("Delete " + fName, 15)

@@ -13,12 +13,12 @@ Public Class Form2
         EraseCmd.Enabled = False
         ' Me.Text carries the watched file's name, which is also its folder name under
         ' generations.
-        If Directory.Exists(Path.Combine(Form1.myAppl.AppPath, "generations", Me.Text)) = False Then
+        If Directory.Exists(Path.Combine(Form1.myAppl.AppPath, Form1.GFolder, Me.Text)) = False Then
             Form1.Wlog("GenLoad missed generations\" & Me.Text, 8 + 4 + 2 + 1)
             Form1.SetStatus4(Me.Text & " の世代フォルダが消失しています", 0)
             Exit Sub
         End If
-        Dim GenNames As String() = Directory.GetFiles(Path.Combine(Form1.myAppl.AppPath, "generations", Me.Text), "*")
+        Dim GenNames As String() = Directory.GetFiles(Path.Combine(Form1.myAppl.AppPath, Form1.GFolder, Me.Text), "*")
         ' Reversing sets the order the count below walks, so the entries that land past
         ' GenRowCountLimit at the tail are the ones removed.
         Array.Sort(GenNames)
@@ -63,8 +63,8 @@ Public Class Form2
     End Sub
 
     Private Sub RecoverCmd_Click(sender As Object, e As EventArgs) Handles RecoverCmd.Click
-        Dim SourceName = Path.Combine(Form1.myAppl.AppPath, "source", Me.Text)
-        Dim GenName As String = Path.Combine(Form1.myAppl.AppPath, "generations", Me.Text, Generations.SelectedCells(0).Value)
+        Dim SourceName = Path.Combine(Form1.myAppl.AppPath, Form1.SFolder, Me.Text)
+        Dim GenName As String = Path.Combine(Form1.myAppl.AppPath, Form1.GFolder, Me.Text, Generations.SelectedCells(0).Value)
         Wlog(GenName, 8 + 4 + 2 + 1)
         Try
             ' The restore overwrites the current file under source.

@@ -7,12 +7,12 @@ Public Class Form3
         FileList.Rows.Clear()
         ' Each folder under generations is named after a source file, and it counts as deleted
         ' only when no file of that name is left in source.
-        Dim Files = Directory.GetDirectories(Form1.myAppl.AppPath & "generations", "*")
+        Dim Files = Directory.GetDirectories(Form1.myAppl.AppPath & Form1.GFolder, "*")
         For Each listData In Files
             Dim flArray = listData.Split(Path.DirectorySeparatorChar)
             ' The last path segment, so "...\generations\a.txt" gives "a.txt".
             Dim SourcePath = flArray(flArray.Length - 1)
-            Dim SourceExist = File.Exists(Path.Combine(Form1.myAppl.AppPath, "source", SourcePath))
+            Dim SourceExist = File.Exists(Path.Combine(Form1.myAppl.AppPath, Form1.SFolder, SourcePath))
             If Not SourceExist Then
                 FileList.Rows.Add(SourcePath)
             End If
@@ -38,7 +38,7 @@ Public Class Form3
             Genlist.Rows.Clear()
             ' Restoring stays off until a version is picked from the rebuilt list.
             SalvageExec.Enabled = False
-            Dim Files = Directory.GetFiles(Path.Combine(Form1.myAppl.AppPath, "generations", FileList.SelectedCells(0).Value), "*")
+            Dim Files = Directory.GetFiles(Path.Combine(Form1.myAppl.AppPath, Form1.GFolder, FileList.SelectedCells(0).Value), "*")
             For Each listData In Files
                 Dim flArray = listData.Split(Path.DirectorySeparatorChar)
                 Dim SourcePath = flArray(flArray.Length - 1)
@@ -55,8 +55,8 @@ Public Class Form3
 
     Private Sub SalvageExec_Click(sender As Object, e As EventArgs) Handles SalvageExec.Click
         If MsgBox(FileList.SelectedCells(0).Value + "を復旧しますか？", vbOKCancel, "確認") = vbOK Then
-            Dim SourceFile As String = Path.Combine(Form1.myAppl.AppPath, "source", FileList.SelectedCells(0).Value)
-            Dim GenerationFile As String = Path.Combine(Form1.myAppl.AppPath, "generations", FileList.SelectedCells(0).Value, Genlist.SelectedCells(1).Value)
+            Dim SourceFile As String = Path.Combine(Form1.myAppl.AppPath, Form1.SFolder, FileList.SelectedCells(0).Value)
+            Dim GenerationFile As String = Path.Combine(Form1.myAppl.AppPath, Form1.GFolder, FileList.SelectedCells(0).Value, Genlist.SelectedCells(1).Value)
             Try
                 Form1.Wlog("copy " & GenerationFile & " to " & SourceFile, 15)
                 ' Without the overwrite flag, Copy throws if the file already exists in source,
@@ -77,13 +77,13 @@ Public Class Form3
         If MsgBox("復活可能なファイルすべてを完全削除してもよいですか？", vbOKCancel, "確認") = vbOK Then
             Form1.Wlog("TrashAllClear_Click", 15)
             Try
-                Dim Files = Directory.GetDirectories(Form1.myAppl.AppPath & "generations", "*")
+                Dim Files = Directory.GetDirectories(Form1.myAppl.AppPath & Form1.GFolder, "*")
                 ' The Try is outside the loop, so one failed delete leaves the remaining folders
                 ' in place.
                 For Each listData In Files
                     Dim flArray = listData.Split(Path.DirectorySeparatorChar)
-                    Dim DeletePath As String = Path.Combine(Form1.myAppl.AppPath, "generations", flArray(flArray.Length - 1))
-                    Dim SourceExist = File.Exists(Path.Combine(Form1.myAppl.AppPath, "source", flArray(flArray.Length - 1)))
+                    Dim DeletePath As String = Path.Combine(Form1.myAppl.AppPath, Form1.GFolder, flArray(flArray.Length - 1))
+                    Dim SourceExist = File.Exists(Path.Combine(Form1.myAppl.AppPath, Form1.SFolder, flArray(flArray.Length - 1)))
                     If Not SourceExist Then
                         Form1.Wlog("Delete " & DeletePath, 15)
                         Directory.Delete(DeletePath, True)
