@@ -120,8 +120,8 @@ Public Class Form1
         Array.Sort(files)
         For Each r In files
             Dim ic As Icon = System.Drawing.Icon.ExtractAssociatedIcon(r)
-            Dim rt() As String = r.Split(Path.DirectorySeparatorChar)
-            Dim FName As String = rt(rt.Length - 1)
+            Dim pathParts() As String = r.Split(Path.DirectorySeparatorChar)
+            Dim FName As String = pathParts(pathParts.Length - 1)
 
             Dim uTime As DateTime = File.GetLastWriteTime(r)
             Dim uStr As String = uTime.ToString("yyyy/MM/dd HH:mm:ss")
@@ -197,16 +197,16 @@ Public Class Form1
             Exit Sub
         End If
 
-        Dim rt() As String = objDialog.FileName.Split(Path.DirectorySeparatorChar)
+        Dim pathParts() As String = objDialog.FileName.Split(Path.DirectorySeparatorChar)
 
         Try
-            Wlog("ImportFIle " + rt(rt.Length - 1), 15)
+            Wlog("ImportFIle " + pathParts(pathParts.Length - 1), 15)
             ' The generation folder is created before the copy, and it remains even if the copy
             ' fails. CreateDirectory does nothing if the folder already exists.
-            Directory.CreateDirectory(Path.Combine(myAppl.AppPath, GFolder, rt(rt.Length - 1)))
+            Directory.CreateDirectory(Path.Combine(myAppl.AppPath, GFolder, pathParts(pathParts.Length - 1)))
             ' Overwrite is False, so importing a name that is already registered fails and reports an
             ' error.
-            File.Copy(objDialog.FileName, Path.Combine(myAppl.AppPath, SFolder, rt(rt.Length - 1)), False)
+            File.Copy(objDialog.FileName, Path.Combine(myAppl.AppPath, SFolder, pathParts(pathParts.Length - 1)), False)
             SetStatus4(objDialog.FileName + " を登録しました")
         Catch ex As Exception
             Wlog("ImportFile " + ex.Message, 15)

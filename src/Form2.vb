@@ -25,8 +25,8 @@ Public Class Form2
         Array.Reverse(GenNames)
         Dim count As Integer = 0
         For Each GenName As String In GenNames
-            Dim ar2 = GenName.Split(Path.DirectorySeparatorChar)
-            Dim Fname As String = ar2(ar2.Length - 1)
+            Dim pathParts = GenName.Split(Path.DirectorySeparatorChar)
+            Dim Fname As String = pathParts(pathParts.Length - 1)
             Dim GenDate As String = File.GetLastWriteTime(Fname)
             Dim fi As New FileInfo(GenName)
             ' file size format

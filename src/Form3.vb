@@ -7,14 +7,14 @@ Public Class Form3
         FileList.Rows.Clear()
         ' Each folder under generations is named after a source file, and it counts as deleted
         ' only when no file of that name is left in source.
-        Dim Files = Directory.GetDirectories(Form1.myAppl.AppPath & Form1.GFolder, "*")
-        For Each listData In Files
-            Dim flArray = listData.Split(Path.DirectorySeparatorChar)
+        Dim Folders = Directory.GetDirectories(Form1.myAppl.AppPath & Form1.GFolder, "*")
+        For Each listData In Folders
+            Dim pathParts = listData.Split(Path.DirectorySeparatorChar)
             ' The last path segment, so "...\generations\a.txt" gives "a.txt".
-            Dim SourcePath = flArray(flArray.Length - 1)
-            Dim SourceExist = File.Exists(Path.Combine(Form1.myAppl.AppPath, Form1.SFolder, SourcePath))
+            Dim FolderName = pathParts(pathParts.Length - 1)
+            Dim SourceExist = File.Exists(Path.Combine(Form1.myAppl.AppPath, Form1.SFolder, FolderName))
             If Not SourceExist Then
-                FileList.Rows.Add(SourcePath)
+                FileList.Rows.Add(FolderName)
             End If
         Next
         If FileList.Rows.Count = 0 Then
@@ -40,11 +40,11 @@ Public Class Form3
             SalvageExec.Enabled = False
             Dim Files = Directory.GetFiles(Path.Combine(Form1.myAppl.AppPath, Form1.GFolder, FileList.SelectedCells(0).Value), "*")
             For Each listData In Files
-                Dim flArray = listData.Split(Path.DirectorySeparatorChar)
-                Dim SourcePath = flArray(flArray.Length - 1)
+                Dim pathParts = listData.Split(Path.DirectorySeparatorChar)
+                Dim GenerationName = pathParts(pathParts.Length - 1)
                 ' The name goes into both columns. The hidden FileName column (index 1) is the one
                 ' SalvageExec_Click reads.
-                Genlist.Rows.Add(SourcePath, SourcePath)
+                Genlist.Rows.Add(GenerationName, GenerationName)
             Next
         End If
     End Sub
@@ -77,13 +77,13 @@ Public Class Form3
         If MsgBox("復活可能なファイルすべてを完全削除してもよいですか？", vbOKCancel, "確認") = vbOK Then
             Form1.Wlog("TrashAllClear_Click", 15)
             Try
-                Dim Files = Directory.GetDirectories(Form1.myAppl.AppPath & Form1.GFolder, "*")
+                Dim Folders = Directory.GetDirectories(Form1.myAppl.AppPath & Form1.GFolder, "*")
                 ' The Try is outside the loop, so one failed delete leaves the remaining folders
                 ' in place.
-                For Each listData In Files
-                    Dim flArray = listData.Split(Path.DirectorySeparatorChar)
-                    Dim DeletePath As String = Path.Combine(Form1.myAppl.AppPath, Form1.GFolder, flArray(flArray.Length - 1))
-                    Dim SourceExist = File.Exists(Path.Combine(Form1.myAppl.AppPath, Form1.SFolder, flArray(flArray.Length - 1)))
+                For Each listData In Folders
+                    Dim pathParts = listData.Split(Path.DirectorySeparatorChar)
+                    Dim DeletePath As String = Path.Combine(Form1.myAppl.AppPath, Form1.GFolder, pathParts(pathParts.Length - 1))
+                    Dim SourceExist = File.Exists(Path.Combine(Form1.myAppl.AppPath, Form1.SFolder, pathParts(pathParts.Length - 1)))
                     If Not SourceExist Then
                         Form1.Wlog("Delete " & DeletePath, 15)
                         Directory.Delete(DeletePath, True)
