@@ -287,7 +287,7 @@ Public Class Form1
             ' The quotes keep a name with spaces as one argument.
             Process.Start("EXPLORER.EXE", """" + Path.Combine(myAppl.AppPath, SFolder, FileName) + """")
         Catch ex As Exception
-            Wlog(ex.Message.ToString(), 15)
+            Wlog(ex.Message, 15)
         End Try
 
         ' Check a generation's number.
@@ -345,7 +345,7 @@ Public Class Form1
             File.Delete(fName)
             SetStatus4(List.SelectedCells(1).Value + "を削除しました")
         Catch ex As Exception
-            Wlog("Delete " + ex.Message.ToString(), 15)
+            Wlog("Delete " + ex.Message, 15)
         End Try
 
         Call ReadFolders()
@@ -405,8 +405,6 @@ Public Class Form1
     End Sub
 
     Private Sub RenameCmd_Sub()
-        Dim fName As String = List.SelectedCells(1).Value
-
         List.SelectedCells(1).ReadOnly = False
 
     End Sub

@@ -27,7 +27,6 @@ Public Class Form2
         For Each GenName As String In GenNames
             Dim pathParts = GenName.Split(Path.DirectorySeparatorChar)
             Dim Fname As String = pathParts(pathParts.Length - 1)
-            Dim GenDate As String = File.GetLastWriteTime(Fname)
             Dim fi As New FileInfo(GenName)
             ' file size format
             Dim lLen As Long = fi.Length
@@ -92,7 +91,7 @@ Public Class Form2
             File.Delete(GenName)
             SetStatus4(Generations.SelectedCells(0).Value + "の世代を削除しました", 0)
         Catch ex As Exception
-            Wlog(ex.Message.ToString, 8 + 4 + 2 + 1)
+            Wlog(ex.Message, 8 + 4 + 2 + 1)
         End Try
         ' Reloading reapplies the count limit and disables both commands if no rows remain.
         GenLoad()
