@@ -29,15 +29,17 @@ Public Class Form1
         Log.Visible = False
 
         ' Check Folder
-        If Not Directory.Exists(Path.Combine(Application.StartupPath, SFolder)) Then
-            Directory.CreateDirectory(Path.Combine(Application.StartupPath, SFolder))
-            Dim di As New DirectoryInfo(Path.Combine(Application.StartupPath, SFolder))
+        Dim sourceFolder As String = Path.Combine(Application.StartupPath, SFolder)
+        If Not Directory.Exists(sourceFolder) Then
+            Directory.CreateDirectory(sourceFolder)
+            Dim di As New DirectoryInfo(sourceFolder)
             di.Attributes = di.Attributes Or FileAttributes.Hidden
         End If
 
-        If Not Directory.Exists(Path.Combine(Application.StartupPath, GFolder)) Then
-            Directory.CreateDirectory(Path.Combine(Application.StartupPath, GFolder))
-            Dim di As New DirectoryInfo(Path.Combine(Application.StartupPath, GFolder))
+        Dim generationsFolder As String = Path.Combine(Application.StartupPath, GFolder)
+        If Not Directory.Exists(generationsFolder) Then
+            Directory.CreateDirectory(generationsFolder)
+            Dim di As New DirectoryInfo(generationsFolder)
             di.Attributes = di.Attributes Or FileAttributes.Hidden
         End If
 
